@@ -1,0 +1,1 @@
+CREATE TABLE Develop (Company TEXT, Website TEXT, Mobile TEXT);

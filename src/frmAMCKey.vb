@@ -1,0 +1,3 @@
+Public Class frmAMCKey
+
+End Class

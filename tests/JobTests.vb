@@ -1,0 +1,81 @@
+Imports System.Reflection
+
+'The jobs on saved places, through frmMain as the program joins it: the databases opened as Sub Main opens them, the
+'form constructed but not shown (its Load ends the program behind the outdated check), and the controls' events raised.
+Public Class JobTests
+
+    Private ReadOnly Form As frmMain
+
+    Public Sub New()
+        OpenDatabases()
+        cnDao.Execute("Delete From Wa")
+        Form = New frmMain
+        Form.Grid.ColumnCount = 5
+    End Sub
+
+    Private Sub AddPlace(ParamArray Values() As String)
+        Dim Rs As DAO.Recordset = cnDao.OpenRecordset("Select * From Wa")
+        Rs.AddNew()
+        For i As Integer = 0 To 4
+            Rs.Fields("T" & i + 1).Value = Values(i)
+        Next
+        Rs.Update(1, False)
+        Rs.Close()
+    End Sub
+
+    Private Sub Raise(Target As Object, Name As String, ParamArray Args() As Object)
+        Target.GetType().GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, Args)
+    End Sub
+
+    Private Function Row(Index As Integer) As String()
+        Return Form.Grid.Rows(Index).Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.Value)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub SavedPlacesListNewestFirstWithTheirCount()
+        AddPlace("Alpha Cafe", "1 Main St", "Cafe", "555-0101", "alpha.example")
+        AddPlace("Beta Bakery", "2 Main St", "Bakery", "555-0102", "beta.example")
+        Raise(Form, "Lv1Load")
+
+        Assert.Equal({"Beta Bakery", "2 Main St", "Bakery", "555-0102", "beta.example"}, Row(0))
+        Assert.Equal({"Alpha Cafe", "1 Main St", "Cafe", "555-0101", "alpha.example"}, Row(1))
+        Assert.Equal("Total Record: 2", Form.lblTotal.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ClearAllDataEmptiesTheTableAndTheGrid()
+        AddPlace("Alpha Cafe", "1 Main St", "Cafe", "555-0101", "alpha.example")
+        Raise(Form, "Lv1Load")
+        Raise(Form.cmdDelete, "OnClick", EventArgs.Empty)
+
+        Assert.Equal(0, cnDao.OpenRecordset("Select * From Wa").RecordCount)
+        Assert.Equal(0, Form.Grid.Rows.Count)
+        Assert.Equal("Total Record: 0", Form.lblTotal.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ExportPutsAHeaderAndEveryPlaceByTitleInTheSheet()
+        AddPlace("Zeta Gym", "9 High St, Leeds", "Gym", "555-0109", "zeta.example")
+        AddPlace("Alpha Cafe", "1 Main St", "Cafe", "555-0101", "alpha.example")
+        IO.File.Delete("Book1.csv")
+        Raise(Form.cmdExport, "OnClick", EventArgs.Empty)
+
+        Assert.Equal({"""Title Name"",""Address"",""Type"",""Phone Number"",""Website""",
+                      """Alpha Cafe"",""1 Main St"",""Cafe"",""555-0101"",""alpha.example""",
+                      """Zeta Gym"",""9 High St, Leeds"",""Gym"",""555-0109"",""zeta.example"""}, IO.File.ReadAllLines("Book1.csv"))
+    End Sub
+
+    <Fact>
+    Public Sub RegisterNowShowsTheProductKeyForm()
+        Raise(Form.lblRegisterNow, "OnClick", EventArgs.Empty)
+
+        Dim Shown As frmProductKey = Application.OpenForms.OfType(Of frmProductKey)().Single()
+        Assert.True(Shown.Visible)
+        Shown.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AnUpperCasedEncryptedDateReadsBack()
+        Assert.Equal(#1/31/2027#, DecryptDate(UCase(EncryptDate(#1/31/2027#, 11)), 11))
+    End Sub
+End Class
