@@ -21,7 +21,7 @@ Public Class frmMain
 
             ChromeDrv = New ChromeDriver(service, optionsNew)
             url_ = txtKeyWords.Text & "," & cboCountry.Text & "," & txtCityName.Text
-            ChromeDrv.Url = "https://www.google.com/search?q=" & Uri.EscapeDataString(url_) & "&tbm=lcl&hl=en"
+            ChromeDrv.Url = If(Environment.GetEnvironmentVariable("GOOGLE_URL"), "https://www.google.com") & "/search?q=" & Uri.EscapeDataString(url_) & "&tbm=lcl&hl=en"
 
         Catch
             Throw
@@ -119,10 +119,10 @@ Public Class frmMain
                         mDao = cnDao.OpenRecordset("Select * From Wa Order By id")
                         mDao.AddNew()
                         mDao.Fields("T1").Value = "" & Title & ""
-                        mDao.Fields("T2").Value = "" & TelePhone & ""
-                        mDao.Fields("T3").Value = "" & WebSiteS & ""
-                        mDao.Fields("T4").Value = "" & AddresS & "," & Detail & ""
-                        mDao.Fields("T5").Value = "" & TD_Title & ""
+                        mDao.Fields("T2").Value = "" & AddresS & "," & Detail & ""
+                        mDao.Fields("T3").Value = "" & TD_Title & ""
+                        mDao.Fields("T4").Value = "" & TelePhone & ""
+                        mDao.Fields("T5").Value = "" & WebSiteS & ""
                         mDao.Update(1, False)
                         mDao.Close()
 

@@ -27,6 +27,26 @@ Public Class JobTests
         Target.GetType().GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, Args)
     End Sub
 
+    'Raises the control's Click, answering each message box it shows from a timer on this thread; returns their texts.
+    Private Function ClickAnswering(Target As Control) As List(Of String)
+        Dim Texts As New List(Of String)
+        Using Answer As New Timer With {.Interval = 200}
+            AddHandler Answer.Tick, Sub()
+                                        For Each Box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                                            Texts.Add(Box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Box))
+                                            Box.Close()
+                                        Next
+                                    End Sub
+            Answer.Start()
+            Raise(Target, "OnClick", EventArgs.Empty)
+        End Using
+        Return Texts
+    End Function
+
+    Private Function Driver() As OpenQA.Selenium.Remote.RemoteWebDriver
+        Return GetType(frmMain).GetField("ChromeDrv", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form)
+    End Function
+
     Private Function Row(Index As Integer) As String()
         Return Form.Grid.Rows(Index).Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.Value)).ToArray()
     End Function
@@ -77,5 +97,31 @@ Public Class JobTests
     <Fact>
     Public Sub AnUpperCasedEncryptedDateReadsBack()
         Assert.Equal(#1/31/2027#, DecryptDate(UCase(EncryptDate(#1/31/2027#, 11)), 11))
+    End Sub
+
+    <Fact>
+    Public Sub GetDataStoresEachMatchingPlaceOfEveryPageThenStopQuitsTheBrowser()
+        Form.cboCountry.SelectedItem = "India"
+        Form.txtKeyWords.Text = "cafe"
+        Assert.Equal({"Firts Enter CityName"}, ClickAnswering(Form.cmdOpenWeb))
+        Assert.Null(Driver())
+        Assert.Equal(0, cnDao.OpenRecordset("Select * From Wa").RecordCount)
+
+        Dim Server As Process = Process.Start(New ProcessStartInfo("mono", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "GoogleSearch.exe") & " 8931") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Try
+            Server.StandardOutput.ReadLine()
+            Environment.SetEnvironmentVariable("GOOGLE_URL", "http://127.0.0.1:8931")
+            Form.txtCityName.Text = "Mumbai"
+            Assert.Equal({"Data Has Been Successfully Collected."}, ClickAnswering(Form.cmdOpenWeb))
+
+            Assert.Equal({"Cafe Juhu", "7 Juhu Tara Road, Mumbai,", "Cafe", "+91 22 5550 0106", "cafejuhu.example"}, Row(0))
+            Assert.Equal({"Cafe Juhu", "Harbour View Cafe", "Chai Corner", "Sea Breeze Cafe"}, Enumerable.Range(0, Form.Grid.Rows.Count).Select(Function(i) Row(i)(0)))
+            Assert.Equal("Total Record: 4", Form.lblTotal.Text)
+
+            Raise(Form.cmdClose, "OnClick", EventArgs.Empty)
+            Assert.Null(Driver().SessionId)
+        Finally
+            Server.Kill()
+        End Try
     End Sub
 End Class
