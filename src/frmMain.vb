@@ -19,6 +19,7 @@ Public Class frmMain
             Dim url_ As String
             Dim optionsNew As ChromeOptions = New ChromeOptions
 
+            If ChromeDrv IsNot Nothing Then ChromeDrv.Quit()
             ChromeDrv = New ChromeDriver(service, optionsNew)
             url_ = txtKeyWords.Text & "," & cboCountry.Text & "," & txtCityName.Text
             ChromeDrv.Url = If(Environment.GetEnvironmentVariable("GOOGLE_URL"), "https://www.google.com") & "/search?q=" & Uri.EscapeDataString(url_) & "&tbm=lcl&hl=en"
@@ -53,6 +54,11 @@ Public Class frmMain
 
         Dim FromPage As Integer = Convert.ToInt32(txtFromPage.Text.Trim())
         Dim ToPage As Integer = Convert.ToInt32(txtToPage.Text.Trim())
+        For i As Integer = 2 To FromPage
+            ChromeDrv.FindElement(By.CssSelector("a#pnnext")).Click()
+            Thread.Sleep(3000)
+            WaitForLoad()
+        Next
         For i As Integer = FromPage To ToPage
             Try
                 Dim z As Integer = 1
@@ -206,11 +212,13 @@ Public Class frmMain
             End If
             Call Open_Browser()
             Call GetScrapData()
-        Catch
+        Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
     Private Sub frmMain_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        If ChromeDrv IsNot Nothing Then ChromeDrv.Quit()
         Application.Exit()
     End Sub
 

@@ -100,7 +100,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub GetDataStoresEachMatchingPlaceOfEveryPageThenStopQuitsTheBrowser()
+    Public Sub GetDataStoresEachMatchingPlaceOfThePagesAskedThenStopQuitsTheBrowser()
         Form.cboCountry.SelectedItem = "India"
         Form.txtKeyWords.Text = "cafe"
         Assert.Equal({"Firts Enter CityName"}, ClickAnswering(Form.cmdOpenWeb))
@@ -117,6 +117,11 @@ Public Class JobTests
             Assert.Equal({"Cafe Juhu", "7 Juhu Tara Road, Mumbai,", "Cafe", "+91 22 5550 0106", "cafejuhu.example"}, Row(0))
             Assert.Equal({"Cafe Juhu", "Harbour View Cafe", "Chai Corner", "Sea Breeze Cafe"}, Enumerable.Range(0, Form.Grid.Rows.Count).Select(Function(i) Row(i)(0)))
             Assert.Equal("Total Record: 4", Form.lblTotal.Text)
+
+            Raise(Form.cmdDelete, "OnClick", EventArgs.Empty)
+            Form.txtFromPage.Text = "2"
+            Assert.Equal({"Data Has Been Successfully Collected."}, ClickAnswering(Form.cmdOpenWeb))
+            Assert.Equal({"Cafe Juhu"}, Enumerable.Range(0, Form.Grid.Rows.Count).Select(Function(i) Row(i)(0)))
 
             Raise(Form.cmdClose, "OnClick", EventArgs.Empty)
             Assert.Null(Driver().SessionId)
