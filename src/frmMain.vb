@@ -596,15 +596,15 @@ errorhandler:
     End Sub
 
     Private Sub cboCountry_KeyDown(sender As Object, e As KeyEventArgs) Handles cboCountry.KeyDown
-        If e.KeyCode = 13 Then txtCityName.Focus()
+        If e.KeyCode = Keys.Enter Then txtCityName.Focus()
     End Sub
 
     Private Sub txtCityName_KeyDown(sender As Object, e As KeyEventArgs) Handles txtCityName.KeyDown
-        If e.KeyCode = 13 Then txtKeyWords.Focus()
+        If e.KeyCode = Keys.Enter Then txtKeyWords.Focus()
     End Sub
 
     Private Sub txtKeyWords_KeyDown(sender As Object, e As KeyEventArgs) Handles txtKeyWords.KeyDown
-        If e.KeyCode = 13 Then cmdOpenWeb.Focus()
+        If e.KeyCode = Keys.Enter Then cmdOpenWeb.Focus()
     End Sub
 
     Private Sub lblRegisterNow_Click(sender As Object, e As EventArgs) Handles lblRegisterNow.Click
