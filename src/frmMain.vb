@@ -133,7 +133,7 @@ Public Class frmMain
                         mDao.Close()
 
 
-                        Lv1Load()
+                        GridLoad()
 
                         Result_Cnt = Result_Cnt + 1
                         lblTotal.Text = "Total Record: " & Grid.RowCount
@@ -156,7 +156,7 @@ Public Class frmMain
             End Try
         Next
 
-        lblTotal.Text = "Total Record: " & Val(Result_Cnt)
+        lblTotal.Text = "Total Record: " & Result_Cnt
 
     End Sub
 
@@ -169,10 +169,9 @@ Public Class frmMain
 
     End Function
 
-    Private Sub Lv1Load()
+    Private Sub GridLoad()
 
-        Dim rowItem2 As String
-        Dim b_Chk As New DataGridViewCheckBoxColumn
+        Dim RowIndex As Integer
         Dim Rs As DAO.Recordset
         Dim Result_Cnt As Integer = 0
         Rs = cnDao.OpenRecordset("Select * From Wa Order By id desc")
@@ -180,11 +179,11 @@ Public Class frmMain
         Do While Rs.EOF = False
 
             With Grid
-                rowItem2 = .Rows.Add(Rs.Fields("T1").Value)
-                .Rows(rowItem2).Cells(1).Value = Rs.Fields("T2").Value
-                .Rows(rowItem2).Cells(2).Value = Rs.Fields("T3").Value
-                .Rows(rowItem2).Cells(3).Value = Rs.Fields("T4").Value
-                .Rows(rowItem2).Cells(4).Value = Rs.Fields("T5").Value
+                RowIndex = .Rows.Add(Rs.Fields("T1").Value)
+                .Rows(RowIndex).Cells(1).Value = Rs.Fields("T2").Value
+                .Rows(RowIndex).Cells(2).Value = Rs.Fields("T3").Value
+                .Rows(RowIndex).Cells(3).Value = Rs.Fields("T4").Value
+                .Rows(RowIndex).Cells(4).Value = Rs.Fields("T5").Value
 
                 Result_Cnt = Result_Cnt + 1
             End With
@@ -193,7 +192,7 @@ Public Class frmMain
 
 
         Rs.Close()
-        lblTotal.Text = "Total Record: " & Val(Result_Cnt)
+        lblTotal.Text = "Total Record: " & Result_Cnt
 
     End Sub
 
@@ -296,7 +295,7 @@ Public Class frmMain
                     .Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
                     .Columns(4).Width = 140
                 End With
-                Call Lv1Load()
+                Call GridLoad()
             End If
         End If
 
@@ -592,7 +591,7 @@ errorhandler:
 
     Private Sub cmdDelete_Click(sender As Object, e As EventArgs) Handles cmdDelete.Click
         cnDao.Execute("Delete * From wa")
-        Call Lv1Load()
+        Call GridLoad()
     End Sub
 
     Private Sub cboCountry_KeyDown(sender As Object, e As KeyEventArgs) Handles cboCountry.KeyDown

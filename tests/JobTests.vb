@@ -55,7 +55,7 @@ Public Class JobTests
     Public Sub SavedPlacesListNewestFirstWithTheirCount()
         AddPlace("Alpha Cafe", "1 Main St", "Cafe", "555-0101", "alpha.example")
         AddPlace("Beta Bakery", "2 Main St", "Bakery", "555-0102", "beta.example")
-        Raise(Form, "Lv1Load")
+        Raise(Form, "GridLoad")
 
         Assert.Equal({"Beta Bakery", "2 Main St", "Bakery", "555-0102", "beta.example"}, Row(0))
         Assert.Equal({"Alpha Cafe", "1 Main St", "Cafe", "555-0101", "alpha.example"}, Row(1))
@@ -65,7 +65,7 @@ Public Class JobTests
     <Fact>
     Public Sub ClearAllDataEmptiesTheTableAndTheGrid()
         AddPlace("Alpha Cafe", "1 Main St", "Cafe", "555-0101", "alpha.example")
-        Raise(Form, "Lv1Load")
+        Raise(Form, "GridLoad")
         Raise(Form.cmdDelete, "OnClick", EventArgs.Empty)
 
         Assert.Equal(0, cnDao.OpenRecordset("Select * From Wa").RecordCount)
