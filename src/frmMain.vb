@@ -39,18 +39,16 @@ Public Class frmMain
         Dim Title As String = ""
         Dim WebSiteS As String = ""
         Dim TelePhone As String = ""
-        Dim TD_Title As String = ""
+        Dim PlaceType As String = ""
         Dim AddresS As String = ""
         Dim Detail As String = ""
         Dim Result_Cnt As Integer = 0
-
-        Dim doc As New HtmlAgilityPack.HtmlDocument()
 
         url = ChromeDrv.Url
 
         Thread.Sleep(5000)
 
-        Dim Lst1 As List(Of IWebElement) = New List(Of IWebElement)(ChromeDrv.FindElements(By.ClassName("VkpGBb")))
+        Dim FirstPageResults As List(Of IWebElement) = New List(Of IWebElement)(ChromeDrv.FindElements(By.ClassName("VkpGBb")))
 
         Dim FromPage As Integer = Convert.ToInt32(txtFromPage.Text.Trim())
         Dim ToPage As Integer = Convert.ToInt32(txtToPage.Text.Trim())
@@ -62,13 +60,12 @@ Public Class frmMain
         For i As Integer = FromPage To ToPage
             Try
                 Dim z As Integer = 1
-                For x As Integer = 0 To Lst1.Count - 1
-                    Dim Lst_ As List(Of IWebElement) = New List(Of IWebElement)(ChromeDrv.FindElements(By.ClassName("VkpGBb")))
+                For x As Integer = 0 To FirstPageResults.Count - 1
+                    Dim PageResults As List(Of IWebElement) = New List(Of IWebElement)(ChromeDrv.FindElements(By.ClassName("VkpGBb")))
                     Try
                         Try
                             z = z + 2
-                            Dim BM As IWebElement = Lst_(x)
-                            BM.Click()
+                            PageResults(x).Click()
                             Thread.Sleep(2000)
                         Catch
                             Exit For
@@ -76,7 +73,7 @@ Public Class frmMain
 
                         Title = ""
                         TelePhone = ""
-                        TD_Title = ""
+                        PlaceType = ""
                         AddresS = ""
                         WebSiteS = ""
                         Detail = ""
@@ -87,36 +84,31 @@ Public Class frmMain
                         End Try
 
                         Try
-                            Dim Tit As IWebElement = ChromeDrv.FindElement(By.ClassName("SPZz6b"))
-                            Title = Tit.Text
+                            Title = ChromeDrv.FindElement(By.ClassName("SPZz6b")).Text
                         Catch
                             Title = ""
                         End Try
 
                         Try
-                            Dim Tel As IWebElement = ChromeDrv.FindElement(By.ClassName("LrzXr"))
-                            TelePhone = Tel.Text
+                            TelePhone = ChromeDrv.FindElement(By.ClassName("LrzXr")).Text
                         Catch
                             TelePhone = ""
                         End Try
 
                         Try
-                            Dim Add As IWebElement = ChromeDrv.FindElement(By.ClassName("zdqRlf"))
-                            AddresS = Add.Text
+                            AddresS = ChromeDrv.FindElement(By.ClassName("zdqRlf")).Text
                         Catch
                             AddresS = ""
                         End Try
 
                         Try
-                            Dim TD As IWebElement = ChromeDrv.FindElement(By.ClassName("QqG1Sd"))
-                            TD_Title = TD.Text
+                            PlaceType = ChromeDrv.FindElement(By.ClassName("QqG1Sd")).Text
                         Catch
-                            TD_Title = ""
+                            PlaceType = ""
                         End Try
 
                         Try
-                            Dim WST As IWebElement = ChromeDrv.FindElement(By.ClassName("zloOqf"))
-                            WebSiteS = WST.Text
+                            WebSiteS = ChromeDrv.FindElement(By.ClassName("zloOqf")).Text
 
                         Catch
                             WebSiteS = ""
@@ -126,7 +118,7 @@ Public Class frmMain
                         mDao.AddNew()
                         mDao.Fields("T1").Value = "" & Title & ""
                         mDao.Fields("T2").Value = "" & AddresS & "," & Detail & ""
-                        mDao.Fields("T3").Value = "" & TD_Title & ""
+                        mDao.Fields("T3").Value = "" & PlaceType & ""
                         mDao.Fields("T4").Value = "" & TelePhone & ""
                         mDao.Fields("T5").Value = "" & WebSiteS & ""
                         mDao.Update(1, False)
